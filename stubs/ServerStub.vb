@@ -1,4 +1,4 @@
-' Stand-in for the maker's servers, on localhost: the receiver of the error reports at /errori.
+' Stand-in for the maker's servers, on localhost: the receiver of the error reports at /errori and the licence server at /ServizioAttivazioni.
 Public Module ServerStub
 
     Public Sub Avvia()
@@ -14,6 +14,10 @@ Public Module ServerStub
                     Select Case contesto.Request.Url.AbsolutePath
                         Case "/errori"
                             Console.WriteLine(richiesta)
+                        Case "/ServizioAttivazioni"
+                            ' Stand-in for the licence server: it always refuses.
+                            contesto.Response.ContentType = "text/xml; charset=utf-8"
+                            risposta = "<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body><VerificaLicenzaResponse xmlns=""http://tempuri.org/""><VerificaLicenzaResult>false</VerificaLicenzaResult></VerificaLicenzaResponse></soap:Body></soap:Envelope>"
                         Case Else
                             contesto.Response.StatusCode = 404
                     End Select
