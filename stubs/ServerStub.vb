@@ -27,6 +27,7 @@ Public Module ServerStub
                 Loop
             End Sub) With {.IsBackground = True}
         servizio.Start()
+        ServizioSdI.Avvia()
     End Sub
 
     Sub Main()
