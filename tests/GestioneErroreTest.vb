@@ -31,12 +31,13 @@ Public Class GestioneErroreTest
     Public Sub ErroreDiRete_AvvisaENonInvia()
         Dim titolo As String = Nothing
         Dim timer As New Timer With {.Interval = 300}
-        AddHandler timer.Tick, Sub()
-                                   For Each finestra In Application.OpenForms.Cast(Of Form)().ToList()
-                                       titolo = finestra.Text
-                                       finestra.Close()
-                                   Next
-                               End Sub
+        AddHandler timer.Tick,
+            Sub()
+                For Each finestra In Application.OpenForms.Cast(Of Form)().ToList()
+                    titolo = finestra.Text
+                    finestra.Close()
+                Next
+            End Sub
         timer.Start()
         Assert.Equal("N", clsFileXmlIva2022.GestioneERRORE(-2147467259, "descrizione", "dove"))
         timer.Stop()

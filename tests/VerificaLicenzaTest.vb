@@ -5,10 +5,11 @@ Public Class VerificaLicenzaTest
         Dim esito As VerificaLicenzaCompletedEventArgs = Nothing
         Dim completato As New Threading.ManualResetEvent(False)
         Dim servizio As New ServizioAttivazioni With {.Url = url}
-        AddHandler servizio.VerificaLicenzaCompleted, Sub(s, e)
-                                                          esito = e
-                                                          completato.Set()
-                                                      End Sub
+        AddHandler servizio.VerificaLicenzaCompleted,
+            Sub(s, e)
+                esito = e
+                completato.Set()
+            End Sub
         servizio.VerificaLicenzaAsync("ABC123")
         Assert.True(completato.WaitOne(10000))
         Return esito

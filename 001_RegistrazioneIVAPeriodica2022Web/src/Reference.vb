@@ -5,7 +5,6 @@
 <System.CodeDom.Compiler.GeneratedCode("System.Web.Services", "4.8.3761.0")>
 Public Delegate Sub VerificaLicenzaCompletedEventHandler(ByVal sender As Object, ByVal e As VerificaLicenzaCompletedEventArgs)
 
-'''<remarks/>
 <System.CodeDom.Compiler.GeneratedCode("System.Web.Services", "4.8.3761.0"),  _
  System.Web.Services.WebServiceBindingAttribute(Name:="ServizioAttivazioniSoap", [Namespace]:="http://tempuri.org/")>  _
 Partial Public Class ServizioAttivazioni
@@ -13,17 +12,14 @@ Partial Public Class ServizioAttivazioni
     
     Private VerificaLicenzaOperationCompleted As System.Threading.SendOrPostCallback
     
-    '''<remarks/>
     Public Event VerificaLicenzaCompleted As VerificaLicenzaCompletedEventHandler
     
-    '''<remarks/>
-    <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/VerificaLicenza", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+    <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/VerificaLicenza")>  _
     Public Function VerificaLicenza(ByVal CodiceLicenza As String) As Boolean
         Dim results() As Object = Me.Invoke("VerificaLicenza", New Object() {CodiceLicenza})
         Return CType(results(0),Boolean)
     End Function
     
-    '''<remarks/>
     Public Sub VerificaLicenzaAsync(ByVal CodiceLicenza As String)
         If (Me.VerificaLicenzaOperationCompleted Is Nothing) Then
             Me.VerificaLicenzaOperationCompleted = AddressOf Me.OnVerificaLicenzaOperationCompleted
@@ -37,7 +33,6 @@ Partial Public Class ServizioAttivazioni
     End Sub
 End Class
 
-'''<remarks/>
 <System.CodeDom.Compiler.GeneratedCode("System.Web.Services", "4.8.3761.0")>  _
 Partial Public Class VerificaLicenzaCompletedEventArgs
     Inherits System.ComponentModel.AsyncCompletedEventArgs
@@ -49,7 +44,6 @@ Partial Public Class VerificaLicenzaCompletedEventArgs
         Me.results = results
     End Sub
     
-    '''<remarks/>
     Public ReadOnly Property Result() As Boolean
         Get
             Me.RaiseExceptionIfNecessary
