@@ -7,12 +7,9 @@ Module basGestioneErrore
         ' Errore ' gestione messaggi.
 
         Dim Invio As String
-        Dim ErrFolder As String
 
         ' Stays "N" if the reporting call throws, so a failed report is never returned as sent.
         Invio = "N"
-
-        ErrFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ZallaFen\DI2022\"
 
         Try
             ' Only this error number gets the offline warning; it is never passed to the reporting
@@ -29,7 +26,7 @@ Module basGestioneErrore
                 Errore_Rest = objGestioneErrori.GestioneErroreRest_Y_N("Programma: " & "IVAPeriodica2022" & " " & "creafilexml " & vbCr & _
                 "Rel.: " & GetSetting("IVAPeriodica2022", "Costanti", "Rel", "1.0.0") & vbCr & _
                 "GestioneErrore: " & Dadove & vbCr & _
-                "Errore: " & Numero & ", " & Descrizione & "")
+                "Errore: " & Numero & ", " & Descrizione)
 
                 ' Any reply other than "N", including an empty one, counts as reported.
                 If Errore_Rest = "N" Then
