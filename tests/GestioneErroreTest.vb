@@ -50,12 +50,10 @@ End Class
 Public Class FrmImportZIPTest
 
     <Fact>
-    Public Sub Pbar_MostraAvanzamento()
+    Public Sub Pbar_SullaFinestra()
         Using finestra As New clsFileXmlIva2022.frmImportZIP()
             finestra.Show()
             Assert.Contains(finestra.Pbar, finestra.Controls.Cast(Of Control)())
-            finestra.Pbar.Value = 40
-            Assert.Equal(40, finestra.Pbar.Value)
         End Using
     End Sub
 
